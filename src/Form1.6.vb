@@ -532,11 +532,11 @@ Partial Public Class Form1
         MenuStrip1.Items.Clear()
         Dim objMenuFile As New ToolStripMenuItem
         objMenuFile.Text = "ファイル(&F)"
-        objMenuFile.DropDownItems.Add("見積一覧表(&F)", Nothing, AddressOf F_Select)
-        objMenuFile.DropDownItems.Add("印刷プレビュー(&P)", Nothing, AddressOf P_Select)
-        objMenuFile.DropDownItems.Add("入力クリア(&C)", Nothing, AddressOf C_Select)
-        objMenuFile.DropDownItems.Add("見積サンプル(&S)", Nothing, AddressOf S_Select)
-        objMenuFile.DropDownItems.Add("メニューに戻る(&M)", Nothing, AddressOf M_Select)
+        objMenuFile.DropDownItems.Add("見積一覧表(&F)", Nothing, AddressOf TextFound)
+        objMenuFile.DropDownItems.Add("印刷プレビュー(&P)", Nothing, AddressOf PrintView)
+        objMenuFile.DropDownItems.Add("入力クリア(&C)", Nothing, AddressOf TextClear)
+        objMenuFile.DropDownItems.Add("見積サンプル(&S)", Nothing, AddressOf Sample)
+        objMenuFile.DropDownItems.Add("メニューに戻る(&M)", Nothing, AddressOf Close)
         MenuStrip1.Items.Add(objMenuFile)
 
     End Sub
