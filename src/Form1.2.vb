@@ -97,6 +97,8 @@ Partial Public Class Form1
             My.Forms.Form9.ShowDialog()
         End If
         SetSelect(1)
+        ' Mono leaves this form disabled after the start menu's modal loop.
+        Me.Enabled = True
 
         _iGroupBox1(1, 0) = CInt(GroupBox1.Font.Size)
         _iGroupBox1(1, 1) = GroupBox1.Top
@@ -269,7 +271,7 @@ L0:
         Dim cInvalid As Char()
         Dim j, iPos As Integer
         Dim sNo As String = _TextBox1(CInt(Label_Key.Text)).Text
-        cInvalid = Path.GetInvalidFileNameChars()
+        cInvalid = (New String(Path.GetInvalidFileNameChars()) & "\/:*?""<>|").ToCharArray()
         ini = New IniFile
         Dim sData As String
         Dim sw As StreamWriter
@@ -373,7 +375,7 @@ L0:
         iFound = 0
         For i = 0 To sFiles.Length - 1
             sName = sFiles(i)
-            sName = Replace(Replace(sName, sAppPath & "\" & sDataFolder & "\", ""), ".txt", "")
+            sName = Replace(Mid(sName, Len(sAppPath & "\" & sDataFolder & "\") + 1), ".txt", "")
             If sName = sNo Then
                 iFound = 1
                 Exit For
@@ -391,7 +393,7 @@ L0:
     Private Sub Sample()
         If MsgBox("サンプルを表示します。", MsgBoxStyle.OkCancel Or MsgBoxStyle.Information, "メッセージ") = MsgBoxResult.Ok Then
             SetSelect(0)
-            DateTimePicker1.Text = CStr(Now)
+            DateTimePicker1.Value = CDate(CStr(Now))
             Dim sRow1(), sRow2(), sRow3(), sRow4(), sRow() As String
             Select Case sAppExe
                 Case "ValroTec"

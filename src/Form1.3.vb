@@ -68,7 +68,7 @@ Partial Public Class Form1
                 Case "N" 'The net amount.
                   iNo = Mid(sMark, 2, 2)
                   sMark = Mid(sMark, 4)
-                  _TextBox1.Item(iNo).Text = Format(Math.Floor(iValueInt / (1 + iValueCalc * 0.01)), "#,0")
+                  _TextBox1.Item(iNo).Text = Format(Math.Floor(iValueInt * 100 / (100 + iValueCalc)), "#,0")
                 Case "S" 'The tax.
                   iNo = Mid(sMark, 2, 2)
                   sMark = Mid(sMark, 4)
@@ -128,6 +128,11 @@ Partial Public Class Form1
     End If
 
     oDataGridView1 = Nothing
+  End Sub
+
+  ' A click gives the grid the focus, which Mono does not give back after a message box.
+  Private Sub DataGridView1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1_0.Click, DataGridView1_1.Click
+    sender.Focus()
   End Sub
 
   Public Sub DataGridView1_0_CellLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1_0.CellLeave
@@ -261,9 +266,9 @@ Partial Public Class Form1
           Case "N" 'The net amount.
             iNo = Mid(sMark, 2, 2)
             sMark = Mid(sMark, 4)
-            ' N treats the total as including the rate: 10,800 at 8 gives floor(10800 / 1.08) =
+            ' N treats the total as including the rate: 10,800 at 8 gives floor(1080000 / 108) =
             ' 10,000.
-            _TextBox1.Item(iNo).Text = Format(Math.Floor(iValueInt / (1 + iValueCalc * 0.01)), "#,0")
+            _TextBox1.Item(iNo).Text = Format(Math.Floor(iValueInt * 100 / (100 + iValueCalc)), "#,0")
           Case "S" 'The tax.
             iNo = Mid(sMark, 2, 2)
             sMark = Mid(sMark, 4)
@@ -303,10 +308,10 @@ Partial Public Class Form1
       iRow = -1
       ReDim sValue(oDataGridView1.ColumnCount - 1)
       For iLoop = 0 To oDataGridView1.RowCount - 1
-        ' The current row is the first one whose column 0 cell is selected. With FullRowSelect
-        ' that is any selected row, and with CellSelect only when column 0 is selected. With no
-        ' such row, nothing happens.
-        If oDataGridView1.Rows(iLoop).Cells(0).Selected Then
+        ' The current row is the current cell's row when its column 0 cell is selected. With
+        ' FullRowSelect that is any current row, and with CellSelect only when column 0 is current.
+        ' With no such row, nothing happens.
+        If oDataGridView1.Rows(iLoop).Cells(0).Selected And iLoop = oDataGridView1.CurrentCellAddress.Y Then
           iRow = iLoop
           For iCol = 0 To oDataGridView1.ColumnCount - 1
             ' Values are copied as strings before swapping, because the swap overwrites this row
@@ -393,7 +398,7 @@ Partial Public Class Form1
       iRow = -1
       ReDim sValue(oDataGridView1.ColumnCount - 1)
       For iLoop = 0 To oDataGridView1.RowCount - 1
-        If oDataGridView1.Rows(iLoop).Cells(0).Selected Then
+        If oDataGridView1.Rows(iLoop).Cells(0).Selected And iLoop = oDataGridView1.CurrentCellAddress.Y Then
           iRow = iLoop
           For iCol = 0 To oDataGridView1.ColumnCount - 1
             sValue(iCol) = CStr(oDataGridView1.Rows(iRow).Cells(iCol).Value)
@@ -447,6 +452,7 @@ Partial Public Class Form1
     oDataGridView1.AutoSizeRowsMode = Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
 
     ' Clearing first drops the old columns with their tags, so ColumnCount creates fresh ones.
+    oDataGridView1.CurrentCell = Nothing
     oDataGridView1.Columns.Clear()
     oDataGridView1.ColumnCount = iDataGrid(0, 0)
     ' Nonzero integers convert to True.

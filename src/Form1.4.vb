@@ -257,7 +257,7 @@ Partial Public Class Form1
             Next
             oStrWrite.Close()
             ' The page is always opened in Internet Explorer, whatever browser is the default.
-            System.Diagnostics.Process.Start("IExplore.exe", sAppPath & "\" & sPrintHtm)
+            System.Diagnostics.Process.Start("IExplore.exe", IO.Path.Combine(sAppPath, sPrintHtm))
         End If
     End Sub
     ''' <summary>

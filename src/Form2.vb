@@ -82,8 +82,9 @@ Public Class Form2
             Next
         End With
 
-        ' The list keeps the reverse of the order returned by GetFiles. An empty folder gives a
+        ' The list keeps the reverse of the names' sorted order. An empty folder gives a
         ' zero-length array, which leaves every row blank.
+        Array.Sort(sFileNames)
         sFiles = Nothing
         ReDim sFiles(sFileNames.Length - 1)
         '降順
@@ -147,7 +148,7 @@ Public Class Form2
                 If i + iPageCount < sFiles.Length Then
                     ' The folder prefix and ".txt" are stripped. Files found in subfolders keep
                     ' their relative path, and it is added back when the file is read.
-                    Dim sFileName As String = Replace(Replace(sFiles(i + iPageCount), Form1.sAppPath & "\" & Form1.sDataFolder & "\", ""), ".txt", "")
+                    Dim sFileName As String = Replace(Mid(sFiles(i + iPageCount), Len(Form1.sAppPath & "\" & Form1.sDataFolder & "\") + 1), ".txt", "")
                     ' The header tag holds the file's name for the double-click handler. An empty
                     ' tag marks a blank row.
                     .Rows(i).HeaderCell.Tag = sFileName
@@ -210,7 +211,7 @@ Public Class Form2
         'ファイルを読み込む
         'base情報
         sValue = Ini.IniFileRead("Date", "Date", "", FileName & strFileName & ".txt")
-        Form1.DateTimePicker1.Text = sValue
+        Form1.DateTimePicker1.Value = CDate(sValue)
         'base情報
         For ii = 0 To Form1._TextBox1.Count - 1
             sValue = Ini.IniFileRead("Text", CStr(ii), "", FileName & strFileName & ".txt")
