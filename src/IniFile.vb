@@ -10,8 +10,9 @@ Public Class IniFile
     Private enc As Encoding = Encoding.GetEncoding("shift_jis")
 
     ''' <summary>
-    ''' The value of sKey in [sSection], trimmed of spaces and tabs (full-width spaces stay), or sDefault when the file, the section or the key
-    ''' is missing. Section and key names compare without case.
+    ''' The value of sKey in [sSection], trimmed of spaces and tabs (full-width spaces stay), or
+    ''' sDefault when the file, the section or the key is missing. Section and key names compare
+    ''' without case.
     ''' </summary>
     Public Function IniFileRead(ByVal sSection As String, ByVal sKey As String, ByVal sDefault As String, ByVal sPath As String) As String
         Dim sLines As List(Of String) = IniLines(sPath)
