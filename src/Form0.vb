@@ -109,13 +109,13 @@ Public Class Form0
         "ご希望内容：" & CR & CR & _
         "ご連絡事項：" & CR & CR & _
         "--------------------------------------------------" & CR
-        System.Diagnostics.Process.Start( _
-        String.Format("mailto:{0}?subject={1}&body={2}", sTo, sSubject, sBody))
+        System.Diagnostics.Process.Start("explorer.exe", _
+        String.Format("""mailto:{0}?subject={1}&body={2}""", sTo, sSubject, sBody))
     End Sub
 
     Private Sub Doc()
         Const sKey As String = "http://www.software.example/"
-        System.Diagnostics.Process.Start(sKey)
+        System.Diagnostics.Process.Start("explorer.exe", sKey)
     End Sub
 
     Private Sub About()

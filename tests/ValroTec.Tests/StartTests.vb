@@ -78,17 +78,14 @@ Public Class StartTests
     Public Sub HelpShowsTheVersionHandsMailAndManualToTheSystemAndUninstalls()
         Dim f1 As ValroTec.Form1 = Forms.Form1
         Dim handedOff As New List(Of String)
+        Dim bMenuStays As Boolean = True
         Call New ValroTec.IniFile().IniFileWrite("Profile", "TextBox0", "Xxxx", IniPath)
         OnShown(Forms.Form0, Sub()
                                  Dim help As ToolStripMenuItem = CType(Forms.Form0.MenuStrip0.Items(0), ToolStripMenuItem)
-                                 ' Mono hands a mailto: or http: address to no program (README): Process.Start
-                                 ' throws here, where Windows opens the mail client and the browser.
                                  For i As Integer = 0 To 1
-                                     Try
-                                         help.DropDownItems(i).PerformClick()
-                                     Catch ex As ComponentModel.Win32Exception
-                                         handedOff.Add(ex.StackTrace)
-                                     End Try
+                                     help.DropDownItems(i).PerformClick()
+                                     handedOff.Add(Opened())
+                                     bMenuStays = bMenuStays And Forms.Form0.Visible
                                  Next
                                  help.DropDownItems(2).PerformClick()
                                  help.DropDownItems(3).PerformClick()
@@ -97,10 +94,10 @@ Public Class StartTests
         f1.Show()
         Done()
 
-        Assert.Equal(2, handedOff.Count)
-        Assert.Contains("Form0.Want", handedOff(0))
-        Assert.Contains("Form0.Doc", handedOff(1))
-        Assert.Contains("Process.Start", handedOff(1))
+        Assert.StartsWith("mailto:support@software.example?subject=あったらいいな機能&body=", handedOff(0))
+        Assert.Contains("%0D%0Aアプリ名：見積書作成君 <Ver 1.02>%0D%0A", handedOff(0))
+        Assert.Equal("http://www.software.example/", handedOff(1))
+        Assert.True(bMenuStays)
         Assert.Equal(vbCrLf & "　　見積書作成君" & vbCrLf & vbCrLf & "　　ValroTec" & vbCrLf & "　　Ver 1.02" & vbCrLf & vbCrLf & "　　Copyright © 2015 Sample Works　　　　　" & vbCrLf, Messages(0))
         Assert.StartsWith("見積書作成君 で使用しているレジストリを削除します。", Messages(1))
         Assert.StartsWith("レジストリを削除しました。", Messages(2))

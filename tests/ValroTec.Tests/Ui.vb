@@ -92,20 +92,28 @@ Friend Module Ui
         Assert.Empty(steps)
     End Sub
 
-    ''' <summary>An IExplore.exe that writes down the page it is asked to open stands first on PATH.</summary>
+    ''' <summary>An IExplore.exe and an explorer.exe that write down what they are asked to open
+    ''' stand first on PATH.</summary>
     Private Sub UseRecordingBrowser()
         Dim sDir As String = IO.Path.Combine(AppPath, "browser")
-        Dim sExe As String = IO.Path.Combine(sDir, "IExplore.exe")
         IO.Directory.CreateDirectory(sDir)
-        IO.File.WriteAllText(sExe, "#!/bin/sh" & vbLf & "echo ""$1"" > '" & OpenedPath & ".new' && mv '" & OpenedPath & ".new' '" & OpenedPath & "'" & vbLf)
-        Process.Start("chmod", "+x " & sExe).WaitForExit()
+        For Each sName As String In {"IExplore.exe", "explorer.exe"}
+            Dim sExe As String = IO.Path.Combine(sDir, sName)
+            IO.File.WriteAllText(sExe, "#!/bin/sh" & vbLf & "echo ""$1"" > '" & OpenedPath & ".new' && mv '" & OpenedPath & ".new' '" & OpenedPath & "'" & vbLf)
+            Process.Start("chmod", "+x " & sExe).WaitForExit()
+        Next
         Environment.SetEnvironmentVariable("PATH", sDir & IO.Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
     End Sub
 
-    ''' <summary>The page the browser was asked to open, once it has written it down.</summary>
+    ''' <summary>The page or address the browser or the shell was asked to open, once it has
+    ''' written it down; the next call waits for the next one.</summary>
     Public Function Opened() As String
         For i As Integer = 1 To 100
-            If IO.File.Exists(OpenedPath) Then Return IO.File.ReadAllText(OpenedPath).Trim()
+            If IO.File.Exists(OpenedPath) Then
+                Dim sOpened As String = IO.File.ReadAllText(OpenedPath).Trim()
+                IO.File.Delete(OpenedPath)
+                Return sOpened
+            End If
             Threading.Thread.Sleep(50)
         Next
         Return Nothing
