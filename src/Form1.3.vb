@@ -325,7 +325,7 @@ Partial Public Class Form1
 
       Select Case e.KeyCode
         Case Keys.Down 'Row move down.
-          If iRow < oDataGridView1.RowCount - 1 And e.Shift Then
+          If iRow < oDataGridView1.RowCount - 1 AndAlso Not oDataGridView1.Rows(iRow + 1).IsNewRow And e.Shift Then
             For iCol = 0 To oDataGridView1.ColumnCount - 1
               sMark = CStr(oDataGridView1.Columns(iCol).HeaderCell.Tag)
               ' Formatted columns are reformatted after the swap, since the copied string may hold
@@ -348,7 +348,7 @@ Partial Public Class Form1
             Next iCol
           End If
         Case Keys.Up   'Row move up.
-          If iRow > 0 And e.Shift Then
+          If iRow > 0 And Not oDataGridView1.Rows(iRow).IsNewRow And e.Shift Then
             For iCol = 0 To oDataGridView1.ColumnCount - 1
               sMark = CStr(oDataGridView1.Columns(iCol).HeaderCell.Tag)
               If InStr(sMark, "F") <> 0 Then
@@ -410,14 +410,14 @@ Partial Public Class Form1
 
       Select Case e.KeyCode
         Case Keys.Down 'Row move down
-          If iRow < oDataGridView1.RowCount - 1 And e.Shift Then
+          If iRow < oDataGridView1.RowCount - 1 AndAlso Not oDataGridView1.Rows(iRow + 1).IsNewRow And e.Shift Then
             For iCol = 0 To oDataGridView1.ColumnCount - 1
               oDataGridView1.Rows(iRow).Cells(iCol).Value = oDataGridView1.Rows(iRow + 1).Cells(iCol).Value
               oDataGridView1.Rows(iRow + 1).Cells(iCol).Value = sValue(iCol)
             Next iCol
           End If
         Case Keys.Up   'Row move up
-          If iRow > 0 And e.Shift Then
+          If iRow > 0 And Not oDataGridView1.Rows(iRow).IsNewRow And e.Shift Then
             For iCol = 0 To oDataGridView1.ColumnCount - 1
               oDataGridView1.Rows(iRow).Cells(iCol).Value = oDataGridView1.Rows(iRow - 1).Cells(iCol).Value
               oDataGridView1.Rows(iRow - 1).Cells(iCol).Value = sValue(iCol)

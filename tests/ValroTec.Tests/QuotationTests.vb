@@ -78,6 +78,13 @@ Public Class QuotationTests
         ' After the message box a click gives the grid the keyboard again.
         Click(grid)
         Assert.True(grid.Focused)
+        ' No row swaps with the new-row placeholder, whether it is below or current.
+        grid.CurrentCell = grid.Rows(1).Cells(0)
+        Press(grid, Keys.Shift Or Keys.Down)
+        Assert.Equal({"B", "C", Nothing}, {0, 1, 2}.Select(Function(i) grid.Rows(i).Cells(0).Value))
+        grid.CurrentCell = grid.Rows(2).Cells(0)
+        Press(grid, Keys.Shift Or Keys.Up)
+        Assert.Equal({"B", "C", Nothing}, {0, 1, 2}.Select(Function(i) grid.Rows(i).Cells(0).Value))
 
         Dim notes As DataGridView = f1.DataGridView1_1
         Type(notes, 0, 0, "N1")
@@ -85,6 +92,9 @@ Public Class QuotationTests
         notes.CurrentCell = notes.Rows(1).Cells(0)
         Press(notes, Keys.Shift Or Keys.Up)
         Assert.Equal({"N2", "N1"}, {0, 1}.Select(Function(i) notes.Rows(i).Cells(0).Value))
+        Press(notes, Keys.Shift Or Keys.Down)
+        Press(notes, Keys.Shift Or Keys.Down)
+        Assert.Equal({"N1", "N2", Nothing}, {0, 1, 2}.Select(Function(i) notes.Rows(i).Cells(0).Value))
     End Sub
 
     <Fact>
