@@ -141,7 +141,7 @@ Public Class Form9
         IniPath = Form1.sAppPath & "\" & Form1.sAppExe & ".ini"
         For i = 0 To 9
             _TextBox9(i).Text = IniK.IniFileRead("Profile", "TextBox" & i, "", IniPath)
-            _ComboBox9(i).Text = IniK.IniFileRead("Profile", "ComboBox" & i, "", IniPath)
+            _ComboBox9(i).Text = IniK.IniFileRead("Profile", "ComboBox" & i, _ComboBox9(i).Text, IniPath)
             sCheck = IniK.IniFileRead("Profile", "CheckBox" & i, "", IniPath)
             ' The value is expected to be "True" or "False", as written by CStr in
             ' Button9_0_Click. A missing key leaves the designer state, which is unchecked.
