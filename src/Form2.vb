@@ -123,7 +123,7 @@ Public Class Form2
     Private Sub ButtonPrevNext()
         If iPageCount = 0 Then
             '最上位項目
-            If sFiles.Length < iRowCount Then
+            If sFiles.Length <= iRowCount Then
                 Button2_0.Enabled = False
                 Button2_1.Enabled = False
             Else
