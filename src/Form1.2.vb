@@ -175,6 +175,7 @@ Partial Public Class Form1
 
     Public Sub Reg_Del(ByVal sSubKeyName As String)
         Dim rKey As RegistryKey = Registry.CurrentUser.CreateSubKey(sSubKeyName)
+        rKey.Close()
         Registry.CurrentUser.DeleteSubKeyTree(sSubKeyName)
     End Sub
 
@@ -193,17 +194,18 @@ Partial Public Class Form1
     End Sub
 
     Public Function Ping_Completed() As Integer
+        Dim objPing As Ping = Nothing
         On Error GoTo L0
         Ping_Completed = 0
         If NetworkInterface.GetIsNetworkAvailable() Then
-            Dim objPing As New Ping
+            objPing = New Ping
             Dim objReply As PingReply = objPing.Send(sServer, 1000)
             If objReply.Status = IPStatus.Success Then
                 Ping_Completed = 1
             End If
-            objPing.Dispose()
         End If
 L0:
+        If objPing IsNot Nothing Then objPing.Dispose()
     End Function
 
     Private Function Http_Get() As String

@@ -35,6 +35,9 @@ Partial Public Class Form1
         ' The name is fixed, so each call replaces the previous stamp.png.
         canvas.Save(sAppPath & "\" & "stamp.png", ImageFormat.Png)
 
+        g.Dispose()
+        pen.Dispose()
+        font.Dispose()
         canvas.Dispose()
 
     End Sub

@@ -296,6 +296,7 @@ Public Class Form9
                 ' 切断
                 sock.Close()
             Catch ex As Exception
+                sock.Close()
             End Try
         End If
 
