@@ -35,7 +35,7 @@ Public Class Form0
         _Button0.Add(Button0_1)
         _Button0.Add(Button0_2)
         _Button0.Add(Button0_3)
-        '-----Botton0 に適用する情報（読込時）
+        '-----Button0 に適用する情報（読込時）
         ReDim _iButton0(_Button0.Count - 1, 4)
         For i = 0 To _Button0.Count - 1
             _iButton0(i, 0) = _Button0(i).Font.Size
@@ -114,8 +114,8 @@ Public Class Form0
     End Sub
 
     Private Sub Doc()
-        Const sKey As String = "http://www.software.example/"
-        System.Diagnostics.Process.Start("explorer.exe", sKey)
+        Const sUrl As String = "http://www.software.example/"
+        System.Diagnostics.Process.Start("explorer.exe", sUrl)
     End Sub
 
     Private Sub About()
@@ -195,7 +195,7 @@ Public Class Form0
         Next
     End Sub
 
-    Private Sub Form9_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub Form0_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         If iStart <> 0 Then
         End If
     End Sub

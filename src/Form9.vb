@@ -37,7 +37,7 @@ Public Class Form9
     Private Sub Form9_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
         Dim IniPath As String
-        Dim IniK As IniFile
+        Dim ini As IniFile
         Dim tsmItem As ToolStripMenuItem
         Dim sCheck As String
 
@@ -135,14 +135,14 @@ Public Class Form9
         MenuStrip9.Items.Add(tsmItem)
 
         'IniFile読込
-        IniK = New IniFile
+        ini = New IniFile
         ' The same path is used for saving and for the existence check in FormClosing. All three
         ' must stay in step.
         IniPath = Form1.sAppPath & "\" & Form1.sAppExe & ".ini"
         For i = 0 To 9
-            _TextBox9(i).Text = IniK.IniFileRead("Profile", "TextBox" & i, "", IniPath)
-            _ComboBox9(i).Text = IniK.IniFileRead("Profile", "ComboBox" & i, _ComboBox9(i).Text, IniPath)
-            sCheck = IniK.IniFileRead("Profile", "CheckBox" & i, "", IniPath)
+            _TextBox9(i).Text = ini.IniFileRead("Profile", "TextBox" & i, "", IniPath)
+            _ComboBox9(i).Text = ini.IniFileRead("Profile", "ComboBox" & i, _ComboBox9(i).Text, IniPath)
+            sCheck = ini.IniFileRead("Profile", "CheckBox" & i, "", IniPath)
             ' The value is expected to be "True" or "False", as written by CStr in
             ' Button9_0_Click. A missing key leaves the designer state, which is unchecked.
             If sCheck <> "" Then _CheckBox9(i).Checked = CBool(sCheck)
@@ -231,7 +231,7 @@ Public Class Form9
     Private Sub ComboBox_CheckBox(ByVal iNo As Integer)
         Dim iSize As Single
         If iStart = 0 Then Exit Sub
-        iSize = CDbl(_ComboBox9(iNo).Text) * 1
+        iSize = CDbl(_ComboBox9(iNo).Text)
         If _CheckBox9(iNo).Checked = True Then
             _TextBox9(iNo).Font = New Font("ＭＳ ゴシック", iSize * ixy, FontStyle.Bold, GraphicsUnit.Pixel)
         Else
@@ -246,49 +246,49 @@ Public Class Form9
     Private Sub Button9_0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9_0.Click
         Dim i As Integer
         Dim sPath As String
-        Dim sMes As String
+        Dim sValue As String
         ' Cancel returns without sending or saving anything.
         If MsgBox("登録しますか？", MsgBoxStyle.Information + MsgBoxStyle.OkCancel, "メッセージ") = MsgBoxResult.Cancel Then
             Exit Sub
         End If
         '署名－－－－－－－－－－－－－－－－－－－－－－－－
-        Dim IniK As New IniFile
+        Dim ini As New IniFile
         'IniFile読込
         sPath = Form1.sAppPath & "\" & Form1.sAppExe & ".ini"
         'アクセスカウンタ
         If Form1.Ping_Completed() Then
             ' The colons are removed from the MAC text before it is sent as s9.
-            Dim aStr As String = Replace(Form1.Mac_Get(), ":", "")
-            Dim Str As String
-            Str = ""
+            Dim sMac As String = Replace(Form1.Mac_Get(), ":", "")
+            Dim sName As String
+            sName = ""
             ' Each of the ten texts is followed by "_", and the cost comes last. So "A", "B" and
             ' eight empty rows with cost 500 give "A_B_________500".
             For i = 0 To 9
-                Str = Str + _TextBox9(i).Text + "_"
+                sName = sName + _TextBox9(i).Text + "_"
             Next
-            Str = Str + CStr(Form1.iAppCost)
-            Dim msg As String : Dim host As String
-            Dim Code As Encoding : Dim Request As IPEndPoint
+            sName = sName + CStr(Form1.iAppCost)
+            Dim msg As String : Dim sPage As String
+            Dim enc As Encoding : Dim ipEnd As IPEndPoint
             Dim dst As IPAddress : Dim sendBytes As Byte()
             Dim sock As Socket
-            host = "/appver.php"
+            sPage = "/appver.php"
             ' 送信する文字列
-            msg = "s0=" & Form1.sAppExe & "&s1=" & Form1.sAppVersion & "&s9=" & aStr & "&sn=" & Str & "&s10=" & "0" & vbCrLf
+            msg = "s0=" & Form1.sAppExe & "&s1=" & Form1.sAppVersion & "&s9=" & sMac & "&sn=" & sName & "&s10=" & "0" & vbCrLf
             ' リクエストラインとヘッダを連結
-            msg = "POST " & host & " HTTP/1.1" & vbCrLf & "Host: " & Form1.sServer & vbCrLf & "Content-Type: application/x-www-form-urlencoded" & vbCrLf & "Content-Length: " & System.Text.Encoding.GetEncoding(932).GetByteCount(msg) & vbCrLf & vbCrLf & msg
+            msg = "POST " & sPage & " HTTP/1.1" & vbCrLf & "Host: " & Form1.sServer & vbCrLf & "Content-Type: application/x-www-form-urlencoded" & vbCrLf & "Content-Length: " & System.Text.Encoding.GetEncoding(932).GetByteCount(msg) & vbCrLf & vbCrLf & msg
             ' 文字列をバイト列に変換する
-            Code = Encoding.GetEncoding("shift_jis")
-            sendBytes = Code.GetBytes(msg)
+            enc = Encoding.GetEncoding("shift_jis")
+            sendBytes = enc.GetBytes(msg)
             ' 接続先を表すオブジェクト
             dst = Dns.GetHostEntry(Form1.sServer).AddressList(0)
-            Request = New IPEndPoint(dst, 80)
+            ipEnd = New IPEndPoint(dst, 80)
             ' ソケット生成
             sock = New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
             ' Connect and send errors are swallowed so that a network failure does not stop the
             ' save. No response is read.
             Try
                 ' 接続開始
-                sock.Connect(Request)
+                sock.Connect(ipEnd)
                 ' 送信開始
                 sock.Send(sendBytes, sendBytes.Length, SocketFlags.None)
                 ' 溜まっているデータを強制送信
@@ -301,31 +301,31 @@ Public Class Form9
         End If
 
         For i = 0 To 9
-            IniK.IniFileWrite("Profile", "TextBox" & i, _TextBox9(i).Text, sPath)
-            IniK.IniFileWrite("Profile", "ComboBox" & i, _ComboBox9(i).Text, sPath)
-            IniK.IniFileWrite("Profile", "CheckBox" & i, CStr(_CheckBox9(i).Checked), sPath)
+            ini.IniFileWrite("Profile", "TextBox" & i, _TextBox9(i).Text, sPath)
+            ini.IniFileWrite("Profile", "ComboBox" & i, _ComboBox9(i).Text, sPath)
+            ini.IniFileWrite("Profile", "CheckBox" & i, CStr(_CheckBox9(i).Checked), sPath)
         Next i
         ' The Stamp keys are written only when they are missing or empty. Values already in the
         ' file are kept.
-        sMes = IniK.IniFileRead("Profile", "Stamp", "", sPath)
-        If sMes = "" Then
-            IniK.IniFileWrite("Profile", "Stamp", "", sPath)
+        sValue = ini.IniFileRead("Profile", "Stamp", "", sPath)
+        If sValue = "" Then
+            ini.IniFileWrite("Profile", "Stamp", "", sPath)
         End If
-        sMes = IniK.IniFileRead("Profile", "StampTop", "", sPath)
-        If sMes = "" Then
-            IniK.IniFileWrite("Profile", "StampTop", "100", sPath)
+        sValue = ini.IniFileRead("Profile", "StampTop", "", sPath)
+        If sValue = "" Then
+            ini.IniFileWrite("Profile", "StampTop", "100", sPath)
         End If
-        sMes = IniK.IniFileRead("Profile", "StampLeft", "", sPath)
-        If sMes = "" Then
-            IniK.IniFileWrite("Profile", "StampLeft", "710", sPath)
+        sValue = ini.IniFileRead("Profile", "StampLeft", "", sPath)
+        If sValue = "" Then
+            ini.IniFileWrite("Profile", "StampLeft", "710", sPath)
         End If
-        sMes = IniK.IniFileRead("Profile", "StampHeight", "", sPath)
-        If sMes = "" Then
-            IniK.IniFileWrite("Profile", "StampHeight", "100", sPath)
+        sValue = ini.IniFileRead("Profile", "StampHeight", "", sPath)
+        If sValue = "" Then
+            ini.IniFileWrite("Profile", "StampHeight", "100", sPath)
         End If
-        sMes = IniK.IniFileRead("Profile", "StampWidth", "", sPath)
-        If sMes = "" Then
-            IniK.IniFileWrite("Profile", "StampWidth", "100", sPath)
+        sValue = ini.IniFileRead("Profile", "StampWidth", "", sPath)
+        If sValue = "" Then
+            ini.IniFileWrite("Profile", "StampWidth", "100", sPath)
         End If
 
         ' Setting 9 marks a completed save, so FormClosing closes without the abandon prompt.
