@@ -13,16 +13,13 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub PrintView(iUseIni As Integer)
         Dim sIniFile As String
-        Dim i, ix, iy, iz As Integer
-        Dim ComboBox1 As ComboBox
+        Dim i, ix, iy As Integer
         Dim oIni As New IniFile
         Dim BaseDataGridView As DataGridView
-        Dim CheckBox1 As CheckBox
         Dim lines As Integer
-        Dim datalines As Integer
         Dim notelines As Integer
         Dim buf As String
-        Dim s1, s2, s3, s4, s5 As String
+        Dim sToken, sText, sRow As String
         buf = ""
 
         sIniFile = sAppPath & "\" & sAppExe & ".ini"
@@ -87,47 +84,47 @@ Partial Public Class Form1
         End If
         If sPrintData <> "" Then
             Dim oStrWrite As StreamWriter
-            Dim sAppMsg As String()
-            sAppMsg = sPrintData.Split(Chr(13))
-            If sAppMsg.Length = 0 Then
+            Dim sPrintLines As String()
+            sPrintLines = sPrintData.Split(Chr(13))
+            If sPrintLines.Length = 0 Then
                 Exit Sub
             End If
             ' The page file is overwritten on every call.
             oStrWrite = New StreamWriter(sAppPath & "\" & sPrintHtm, False, System.Text.Encoding.GetEncoding("shift_jis"))
-            For i = 0 To sAppMsg.Length - 1
+            For i = 0 To sPrintLines.Length - 1
                 For iy = 0 To 9
-                    s1 = "$c" & CStr(iy) & "$"
-                    s2 = "TextBox" & CStr(iy)
-                    If InStr(sAppMsg(i), s1) Then
+                    sToken = "$c" & CStr(iy) & "$"
+                    sText = "TextBox" & CStr(iy)
+                    If InStr(sPrintLines(i), sToken) Then
                         If iUseIni Then
-                            buf = oIni.IniFileRead("Profile", s2, "", sIniFile)
+                            buf = oIni.IniFileRead("Profile", sText, "", sIniFile)
                         Else
                             buf = Form9._TextBox9(iy).Text
                         End If
-                        sAppMsg(i) = Replace(sAppMsg(i), s1, buf)
+                        sPrintLines(i) = Replace(sPrintLines(i), sToken, buf)
                     End If
                 Next
 
                 For iy = 0 To 9
-                    s1 = "$s" & CStr(iy) & "$"
-                    s2 = "ComboBox" & CStr(iy)
-                    If InStr(sAppMsg(i), s1) Then
+                    sToken = "$s" & CStr(iy) & "$"
+                    sText = "ComboBox" & CStr(iy)
+                    If InStr(sPrintLines(i), sToken) Then
                         If iUseIni Then
                             ' The leading "0" turns an empty ini value into "0px".
-                            buf = "0" & oIni.IniFileRead("Profile", s2, "", sIniFile) & "px"
+                            buf = "0" & oIni.IniFileRead("Profile", sText, "", sIniFile) & "px"
                         Else
                             buf = Form9._ComboBox9(iy).Text & "px"
                         End If
-                        sAppMsg(i) = Replace(sAppMsg(i), s1, buf)
+                        sPrintLines(i) = Replace(sPrintLines(i), sToken, buf)
                     End If
                 Next
 
                 For iy = 0 To 9
-                    s1 = "$w" & CStr(iy) & "$"
-                    s2 = "CheckBox" & CStr(iy)
-                    If InStr(sAppMsg(i), s1) Then
+                    sToken = "$w" & CStr(iy) & "$"
+                    sText = "CheckBox" & CStr(iy)
+                    If InStr(sPrintLines(i), sToken) Then
                         If iUseIni Then
-                            buf = oIni.IniFileRead("Profile", s2, "", sIniFile)
+                            buf = oIni.IniFileRead("Profile", sText, "", sIniFile)
                             ' Only "True" or "true" gives bold. Any other value, including empty,
                             ' gives normal.
                             If buf = "True" Or buf = "true" Then
@@ -140,63 +137,63 @@ Partial Public Class Form1
                         Else
                             buf = "normal"
                         End If
-                        sAppMsg(i) = Replace(sAppMsg(i), s1, buf)
+                        sPrintLines(i) = Replace(sPrintLines(i), sToken, buf)
                     End If
                 Next
 
-                s1 = "$date$"
-                If InStr(sAppMsg(i), s1) Then
-                    sAppMsg(i) = Replace(sAppMsg(i), s1, Format(DateTimePicker1.Value, "yyyy/MM/dd"))
+                sToken = "$date$"
+                If InStr(sPrintLines(i), sToken) Then
+                    sPrintLines(i) = Replace(sPrintLines(i), sToken, Format(DateTimePicker1.Value, "yyyy/MM/dd"))
                 End If
 
                 For ix = 0 To _TextBox1.Count - 1
-                    s1 = "$" & CStr(ix) & "$"
+                    sToken = "$" & CStr(ix) & "$"
                     ' A hidden text box erases its placeholder. A visible one inserts its text,
                     ' with CRLF turned into <br />.
                     If _TextBox1(ix).Visible = True Then
-                        If InStr(sAppMsg(i), s1) Then
-                            sAppMsg(i) = Replace(sAppMsg(i), s1, Replace(_TextBox1(ix).Text, vbCrLf, "<br />"))
+                        If InStr(sPrintLines(i), sToken) Then
+                            sPrintLines(i) = Replace(sPrintLines(i), sToken, Replace(_TextBox1(ix).Text, vbCrLf, "<br />"))
                         End If
                     Else
-                        sAppMsg(i) = Replace(sAppMsg(i), s1, "")
+                        sPrintLines(i) = Replace(sPrintLines(i), sToken, "")
                     End If
                 Next
                 ' A line holding $b$ or $n$ is a row template. It is written once per row, never
                 ' as itself.
-                If InStr(sAppMsg(i), "$b$") Or InStr(sAppMsg(i), "$n$") Then
-                    s1 = "$b$"
-                    If InStr(sAppMsg(i), s1) Then
+                If InStr(sPrintLines(i), "$b$") Or InStr(sPrintLines(i), "$n$") Then
+                    sToken = "$b$"
+                    If InStr(sPrintLines(i), sToken) Then
                         If _DataGridView1(0).Visible = True Then
                             BaseDataGridView = _DataGridView1(0)
                             buf = ""
                             For ix = 0 To BaseDataGridView.RowCount - 1
-                                s5 = Replace(sAppMsg(i), s1, "")
+                                sRow = Replace(sPrintLines(i), sToken, "")
                                 For iy = 0 To BaseDataGridView.ColumnCount - 1
-                                    s2 = CStr(BaseDataGridView.Rows(ix).Cells(iy).Value)
+                                    sText = CStr(BaseDataGridView.Rows(ix).Cells(iy).Value)
                                     ' A header ending in a space marks a column whose values are
                                     ' inserted unformatted.
                                     If Strings.Right(BaseDataGridView.Columns(iy).HeaderText, 1) = " " Then
-                                        s5 = Replace(s5, "$b" & iy & "$", s2)
-                                    ElseIf s2 = "" Then
-                                        s5 = Replace(s5, "$b" & iy & "$", "")
-                                    ElseIf IsNumeric(s2) = False Then
-                                        s5 = Replace(s5, "$b" & iy & "$", s2)
+                                        sRow = Replace(sRow, "$b" & iy & "$", sText)
+                                    ElseIf sText = "" Then
+                                        sRow = Replace(sRow, "$b" & iy & "$", "")
+                                    ElseIf IsNumeric(sText) = False Then
+                                        sRow = Replace(sRow, "$b" & iy & "$", sText)
                                     Else
                                         ' Numeric cells are rounded to whole numbers and grouped.
                                         ' For example, "1234567" becomes "1,234,567".
-                                        s5 = Replace(s5, "$b" & iy & "$", Format(CLng(s2), "#,0"))
+                                        sRow = Replace(sRow, "$b" & iy & "$", Format(CLng(sText), "#,0"))
                                     End If
                                 Next
-                                buf = buf + Replace(s5, "$cr$", vbCrLf)
+                                buf = buf + Replace(sRow, "$cr$", vbCrLf)
                             Next
                             ' Blank rows pad the table up to lines. No padding is added when
                             ' RowCount already reaches lines.
                             For ix = BaseDataGridView.RowCount To lines - 1
-                                s5 = Replace(sAppMsg(i), s1, "")
+                                sRow = Replace(sPrintLines(i), sToken, "")
                                 For iy = 0 To BaseDataGridView.ColumnCount - 1
-                                    s5 = Replace(s5, "$b" & iy & "$", "")
+                                    sRow = Replace(sRow, "$b" & iy & "$", "")
                                 Next
-                                buf = buf + Replace(s5, "$cr$", vbCrLf)
+                                buf = buf + Replace(sRow, "$cr$", vbCrLf)
                             Next
                             oStrWrite.WriteLine(buf)
                             BaseDataGridView = Nothing
@@ -205,54 +202,54 @@ Partial Public Class Form1
                             ' to $b9$ are cleared.
                             buf = ""
                             For ix = 0 To lines - 1
-                                s5 = Replace(sAppMsg(i), s1, "")
+                                sRow = Replace(sPrintLines(i), sToken, "")
                                 For iy = 0 To 9
-                                    s5 = Replace(s5, "$b" & iy & "$", "")
+                                    sRow = Replace(sRow, "$b" & iy & "$", "")
                                 Next
-                                buf = buf + Replace(s5, "$cr$", vbCrLf)
+                                buf = buf + Replace(sRow, "$cr$", vbCrLf)
                             Next
                             oStrWrite.WriteLine(buf)
                         End If
                     End If
 
-                    s1 = "$n$"
-                    If InStr(sAppMsg(i), s1) Then
+                    sToken = "$n$"
+                    If InStr(sPrintLines(i), sToken) Then
                         If _DataGridView1(1).Visible = True Then
                             BaseDataGridView = _DataGridView1(1)
                             buf = ""
                             For ix = 0 To BaseDataGridView.RowCount - 1
-                                s5 = Replace(sAppMsg(i), s1, "")
+                                sRow = Replace(sPrintLines(i), sToken, "")
                                 For iy = 0 To BaseDataGridView.ColumnCount - 1
-                                    s2 = CStr(BaseDataGridView.Rows(ix).Cells(iy).Value)
-                                    s5 = Replace(s5, "$n" & iy & "$", s2)
+                                    sText = CStr(BaseDataGridView.Rows(ix).Cells(iy).Value)
+                                    sRow = Replace(sRow, "$n" & iy & "$", sText)
                                 Next
-                                buf = buf + Replace(s5, "$cr$", vbCrLf)
+                                buf = buf + Replace(sRow, "$cr$", vbCrLf)
                             Next
                             ' Notes are padded with blank rows up to notelines, the same way as
                             ' the data table.
                             For ix = BaseDataGridView.RowCount To notelines - 1
-                                s5 = Replace(sAppMsg(i), s1, "")
+                                sRow = Replace(sPrintLines(i), sToken, "")
                                 For iy = 0 To BaseDataGridView.ColumnCount - 1
-                                    s5 = Replace(s5, "$n" & iy & "$", "")
+                                    sRow = Replace(sRow, "$n" & iy & "$", "")
                                 Next
-                                buf = buf + Replace(s5, "$cr$", vbCrLf)
+                                buf = buf + Replace(sRow, "$cr$", vbCrLf)
                             Next
                             oStrWrite.WriteLine(buf)
                             BaseDataGridView = Nothing
                         Else
                             buf = ""
                             For ix = 0 To notelines - 1
-                                s5 = Replace(sAppMsg(i), s1, "")
+                                sRow = Replace(sPrintLines(i), sToken, "")
                                 For iy = 0 To 9
-                                    s5 = Replace(s5, "$n" & iy & "$", "")
+                                    sRow = Replace(sRow, "$n" & iy & "$", "")
                                 Next
-                                buf = buf + Replace(s5, "$cr$", vbCrLf)
+                                buf = buf + Replace(sRow, "$cr$", vbCrLf)
                             Next
                             oStrWrite.WriteLine(buf)
                         End If
                     End If
                 Else
-                    oStrWrite.WriteLine(sAppMsg(i))
+                    oStrWrite.WriteLine(sPrintLines(i))
                 End If
             Next
             oStrWrite.Close()
@@ -265,19 +262,18 @@ Partial Public Class Form1
     ''' eight spaces before "&lt;td&gt;" become two tabs.
     ''' </summary>
     Private Function FormatHtml(ByVal Text As String) As String
-        Dim s, w As String
+        Dim w As String
         Dim i As Integer
-        Dim htmd As String
-        s = Text
-        htmd = Mid(s.TrimStart(), 1)
-        ' For all-whitespace text, htmd is empty and InStr returns 1, so the text is kept
+        Dim sTrimmed As String
+        sTrimmed = Text.TrimStart()
+        ' For all-whitespace text, sTrimmed is empty and InStr returns 1, so the text is kept
         ' unchanged.
-        i = InStr(Text, htmd)
+        i = InStr(Text, sTrimmed)
         If i Then
             w = Replace(Mid(Text, 1, i - 1), "    ", vbTab) & Mid(Text, i) & vbCrLf
         Else
             w = Text & vbCrLf
         End If
-        Return (w)
+        Return w
     End Function
 End Class
