@@ -299,7 +299,7 @@ L0:
             MsgBox(_Label1(CInt(Label_Key.Text)).Text & "に使用できな文字（" & Mid(sNo, iPos + 1, 1) & "）があります。", MsgBoxStyle.Information, "メッセージ")
             Exit Sub
         End If
-        If FileFounded(sNo) = 1 Then
+        If FileFound(sNo) = 1 Then
             If MsgBox(_Label1(CInt(Label_Key.Text)).Text & " " & sNo & " は登録済です。上書き登録しますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Information, "メッセージ") = MsgBoxResult.No Then
                 Exit Sub
             End If
@@ -370,7 +370,7 @@ L0:
         My.Forms.Form2.ShowDialog()
     End Sub
 
-    Private Function FileFounded(ByVal sNo As String) As Integer
+    Private Function FileFound(ByVal sNo As String) As Integer
         Dim iFound, i As Integer
         Dim sName As String
         Dim sFiles As String() = Directory.GetFiles(sAppPath & "\" & sDataFolder, "*.txt", SearchOption.AllDirectories)
@@ -395,8 +395,8 @@ L0:
     Private Sub Sample()
         If MsgBox("サンプルを表示します。", MsgBoxStyle.OkCancel Or MsgBoxStyle.Information, "メッセージ") = MsgBoxResult.Ok Then
             SetSelect(0)
-            DateTimePicker1.Value = CDate(CStr(Now))
-            Dim sRow1(), sRow2(), sRow3(), sRow4(), sRow() As String
+            DateTimePicker1.Value = Now
+            Dim sRow() As String
             Select Case sAppExe
                 Case "ValroTec"
                     _TextBox1(0).Text = "□□□□株式会社" & vbCrLf & "　　　　◇◇◇"
@@ -418,29 +418,25 @@ L0:
                         sRow(2) = "式"
                         sRow(3) = "100,000"
                         sRow(4) = "100,000"
-                        sRow1 = New String() {sRow(0), sRow(1), sRow(2), sRow(3), sRow(4)}
-                        .Rows.Add(sRow1)
+                        .Rows.Add(sRow)
                         sRow(0) = "□□□□"
                         sRow(1) = "2"
                         sRow(2) = "式"
                         sRow(3) = "45,000"
                         sRow(4) = "90,000"
-                        sRow2 = New String() {sRow(0), sRow(1), sRow(2), sRow(3), sRow(4)}
-                        .Rows.Add(sRow2)
+                        .Rows.Add(sRow)
                         sRow(0) = "消費税(8%)"
                         sRow(1) = "1"
                         sRow(2) = "式"
                         sRow(3) = "15,200"
                         sRow(4) = "15,200"
-                        sRow3 = New String() {sRow(0), sRow(1), sRow(2), sRow(3), sRow(4)}
-                        .Rows.Add(sRow3)
+                        .Rows.Add(sRow)
                         sRow(0) = "　－－－　以下余白　－－－"
                         sRow(1) = ""
                         sRow(2) = ""
                         sRow(3) = ""
                         sRow(4) = ""
-                        sRow4 = New String() {sRow(0), sRow(1), sRow(2), sRow(3), sRow(4)}
-                        .Rows.Add(sRow4)
+                        .Rows.Add(sRow)
                         .CurrentCell.Style.BackColor = Color.White
                         .CurrentCell.Style.SelectionBackColor = Color.White
                     End With
