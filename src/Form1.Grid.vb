@@ -9,12 +9,12 @@ Partial Public Class Form1
   Private Sub InputCheck(ByVal sTaxNo As String, ByVal sTextNo As String)
     If sTaxNo <> sTextNo Or iStart = 0 Then Exit Sub
 
-    Dim iniFile As New IniFile
-    Dim sTaxInFile As String
-    sTaxInFile = sAppPath & "\" & sAppExe & ".ini"
+    Dim oIni As New IniFile
+    Dim sIniFile As String
+    sIniFile = sAppPath & "\" & sAppExe & ".ini"
 
-    Dim iValueInt As Long
-    Dim iValueCalc As Long
+    Dim iTotal As Long
+    Dim iRate As Long
 
     Dim iLoop As Integer
     Dim sValueStr As String
@@ -35,14 +35,14 @@ Partial Public Class Form1
             'The substitution start position.
             iNo = InStr(sMark, "=")
             ' The tag is cut at "=". The next digit is the column to sum, and the rest are result
-            ' codes, handled as in ReMoveCheck.
+            ' codes, handled as in FormulaCheck.
             sMark = Mid(sMark, iNo)
             iNo = Mid(sMark, 2, 1)
             sMark = Mid(sMark, 3)
-            iValueInt = 0
+            iTotal = 0
             For i = 0 To .RowCount - 1
               If IsNumeric(.Rows(i).Cells(iNo).Value) Then
-                iValueInt += CLng(.Rows(i).Cells(iNo).Value)
+                iTotal += CLng(.Rows(i).Cells(iNo).Value)
               End If
             Next i
             While sMark <> ""
@@ -52,31 +52,31 @@ Partial Public Class Form1
                   sMark = Mid(sMark, 4)
                   sValueStr = _TextBox1.Item(iNo).Text
                   If IsNumeric(sValueStr) Then
-                    iValueCalc = CInt(sValueStr)
+                    iRate = CInt(sValueStr)
                   Else
-                    sValueStr = iniFile.IniFileRead("Tax", "Tax", "", sTaxInFile)
+                    sValueStr = oIni.IniFileRead("Tax", "Tax", "", sIniFile)
                     If IsNumeric(sValueStr) Then
-                      iValueCalc = CInt(sValueStr)
+                      iRate = CInt(sValueStr)
                     Else
-                      iValueCalc = 8
+                      iRate = 8
                     End If
                   End If
                 Case "T" 'The total.
                   iNo = Mid(sMark, 2, 2)
                   sMark = Mid(sMark, 4)
-                  _TextBox1.Item(iNo).Text = Format(iValueInt, "#,0")
+                  _TextBox1.Item(iNo).Text = Format(iTotal, "#,0")
                 Case "N" 'The net amount.
                   iNo = Mid(sMark, 2, 2)
                   sMark = Mid(sMark, 4)
-                  _TextBox1.Item(iNo).Text = Format(Math.Floor(iValueInt * 100 / (100 + iValueCalc)), "#,0")
+                  _TextBox1.Item(iNo).Text = Format(Math.Floor(iTotal * 100 / (100 + iRate)), "#,0")
                 Case "S" 'The tax.
                   iNo = Mid(sMark, 2, 2)
                   sMark = Mid(sMark, 4)
-                  _TextBox1.Item(iNo).Text = Format((iValueInt * iValueCalc) * 0.01, "#,0")
+                  _TextBox1.Item(iNo).Text = Format((iTotal * iRate) * 0.01, "#,0")
                 Case "G" 'The gross amount.
                   iNo = Mid(sMark, 2, 2)
                   sMark = Mid(sMark, 4)
-                  _TextBox1.Item(iNo).Text = Format(iValueInt * (iValueCalc * 0.01 + 1), "#,0")
+                  _TextBox1.Item(iNo).Text = Format(iTotal * (iRate * 0.01 + 1), "#,0")
 
                 Case "F"
                   Exit While
@@ -166,20 +166,20 @@ Partial Public Class Form1
   End Sub
 
   Private Sub DataGridView1_0_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1_0.CellEndEdit
-    Call ReMoveCheck(0, e.RowIndex, e.ColumnIndex)
+    Call FormulaCheck(0, e.RowIndex, e.ColumnIndex)
   End Sub
   ''' <summary>
   ''' Runs after an edit in grid 0 when the column's header tag holds a formula. Example tag
   ''' "2*3=4%01T02N03S04G05F#,0": column 2 times column 3 goes to column 4, then results go to text
   ''' boxes 1 to 5.
   ''' </summary>
-  Private Sub ReMoveCheck(ByVal iDataGridView1 As Integer, ByVal iRowIndex As Integer, ByVal iColumnIndex As Integer)
-    Dim iniFile As New IniFile
-    Dim sTaxInFile As String
-    sTaxInFile = sAppPath & "\" & sAppExe & ".ini"
+  Private Sub FormulaCheck(ByVal iDataGridView1 As Integer, ByVal iRowIndex As Integer, ByVal iColumnIndex As Integer)
+    Dim oIni As New IniFile
+    Dim sIniFile As String
+    sIniFile = sAppPath & "\" & sAppExe & ".ini"
 
-    Dim iValueInt As Long
-    Dim iValueCalc As Long
+    Dim iTotal As Long
+    Dim iRate As Long
 
     Dim sValueStr As String
     Dim sValueChk As String
@@ -232,15 +232,15 @@ Partial Public Class Form1
 
       ' iNo still holds the target column set by the "=" code, so this sums that result column
       ' over all rows, not the edited column.
-      iValueInt = 0
+      iTotal = 0
       For i = 0 To oDataGridView1.RowCount - 1
         If IsNumeric(oDataGridView1.Rows(i).Cells(iNo).Value) Then
-          iValueInt += CLng(oDataGridView1.Rows(i).Cells(iNo).Value)
+          iTotal += CLng(oDataGridView1.Rows(i).Cells(iNo).Value)
         End If
       Next i
 
       ' Each code removes its own characters from sMark. "%" must come before N, S and G, because
-      ' iValueCalc starts at 0 and those codes read it.
+      ' iRate starts at 0 and those codes read it.
       While sMark <> ""
         Select Case Mid(sMark, 1, 1) 'The DataGridView cell chek.
           ' The rate is the numeric text of the text box at the two-digit index. Otherwise it is
@@ -250,35 +250,35 @@ Partial Public Class Form1
             sMark = Mid(sMark, 4)
             sValueStr = _TextBox1.Item(iNo).Text
             If IsNumeric(sValueStr) Then
-              iValueCalc = CInt(sValueStr)
+              iRate = CInt(sValueStr)
             Else
-              sValueStr = iniFile.IniFileRead("Tax", "Tax", "", sTaxInFile)
+              sValueStr = oIni.IniFileRead("Tax", "Tax", "", sIniFile)
               If IsNumeric(sValueStr) Then
-                iValueCalc = CInt(sValueStr)
+                iRate = CInt(sValueStr)
               Else
-                iValueCalc = 8
+                iRate = 8
               End If
             End If
           Case "T" 'The total.
             iNo = Mid(sMark, 2, 2)
             sMark = Mid(sMark, 4)
-            _TextBox1.Item(iNo).Text = Format(iValueInt, "#,0")
+            _TextBox1.Item(iNo).Text = Format(iTotal, "#,0")
           Case "N" 'The net amount.
             iNo = Mid(sMark, 2, 2)
             sMark = Mid(sMark, 4)
             ' N treats the total as including the rate: 10,800 at 8 gives floor(1080000 / 108) =
             ' 10,000.
-            _TextBox1.Item(iNo).Text = Format(Math.Floor(iValueInt * 100 / (100 + iValueCalc)), "#,0")
+            _TextBox1.Item(iNo).Text = Format(Math.Floor(iTotal * 100 / (100 + iRate)), "#,0")
           Case "S" 'The tax.
             iNo = Mid(sMark, 2, 2)
             sMark = Mid(sMark, 4)
             ' S and G treat the total as excluding the rate: 10,800 at 8 gives 864 and 11,664, and
             ' 1,234 at 8 gives 98.72, shown as "99".
-            _TextBox1.Item(iNo).Text = Format((iValueInt * iValueCalc) * 0.01, "#,0")
+            _TextBox1.Item(iNo).Text = Format((iTotal * iRate) * 0.01, "#,0")
           Case "G" 'The gross amount.
             iNo = Mid(sMark, 2, 2)
             sMark = Mid(sMark, 4)
-            _TextBox1.Item(iNo).Text = Format(iValueInt * (iValueCalc * 0.01 + 1), "#,0")
+            _TextBox1.Item(iNo).Text = Format(iTotal * (iRate * 0.01 + 1), "#,0")
 
           ' "F" ends parsing. The rest of the tag is the display format applied to the edited
           ' cell.
