@@ -22,7 +22,7 @@ Public Class Form2
     Private iPageCount As Integer
     Private sFiles(1) As String
     Private Ini As New IniFile
-    Private FileName As String = Form1.sAppPath & "\" & Form1.sDataFolder & "\"
+    Private sDataPath As String = Form1.sAppPath & "\" & Form1.sDataFolder & "\"
 
     Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' iStart stays 0 while Load sets the size, so Resize does not scale before the design
@@ -143,7 +143,7 @@ Public Class Form2
     '一覧表示
     Private Sub ListView()
         ' This runs over the twenty rows created in Load.
-        For i As Integer = 0 To 19
+        For i As Integer = 0 To iRowCount - 1
             With DataGridView2_0
                 If i + iPageCount < sFiles.Length Then
                     ' The folder prefix and ".txt" are stripped. Files found in subfolders keep
@@ -160,9 +160,9 @@ Public Class Form2
                         ' A column tagged "-1" shows the date. Every other column tag must be
                         ' numeric, because it is the key number in the Text section.
                         If sKey = "-1" Then
-                            sValue = Ini.IniFileRead("Date", "Date", "", FileName & sFileName & ".txt")
+                            sValue = Ini.IniFileRead("Date", "Date", "", sDataPath & sFileName & ".txt")
                         Else
-                            sValue = Ini.IniFileRead("Text", CStr(CInt(sKey)), "", FileName & sFileName & ".txt")
+                            sValue = Ini.IniFileRead("Text", CStr(CInt(sKey)), "", sDataPath & sFileName & ".txt")
                         End If
                         ' Line breaks are stored as "<br />" and restored here for display.
                         .Rows(i).Cells(ii).Value = Replace(sValue, "<br />", vbNewLine)
@@ -210,11 +210,11 @@ Public Class Form2
 
         'ファイルを読み込む
         'base情報
-        sValue = Ini.IniFileRead("Date", "Date", "", FileName & strFileName & ".txt")
+        sValue = Ini.IniFileRead("Date", "Date", "", sDataPath & strFileName & ".txt")
         Form1.DateTimePicker1.Value = CDate(sValue)
         'base情報
         For ii = 0 To Form1._TextBox1.Count - 1
-            sValue = Ini.IniFileRead("Text", CStr(ii), "", FileName & strFileName & ".txt")
+            sValue = Ini.IniFileRead("Text", CStr(ii), "", sDataPath & strFileName & ".txt")
             sValue = Replace(sValue, "<br />", vbNewLine)
             ' Hidden text boxes keep their current values.
             If Form1._TextBox1(ii).Visible = True Then
@@ -227,7 +227,7 @@ Public Class Form2
             If .Visible = True Then
                 .Rows.Clear()
                 For ii = 0 To 99
-                    sValue = Ini.IniFileRead("Data0", CStr(ii) & "-0", "", FileName & strFileName & ".txt")
+                    sValue = Ini.IniFileRead("Data0", CStr(ii) & "-0", "", sDataPath & strFileName & ".txt")
                     ' Rows are read in order until the first row whose column 0 is empty, up to
                     ' 100 rows of 10 columns each. Later rows in the file are ignored.
                     If sValue = "" Then GoTo jmp1
@@ -236,7 +236,7 @@ Public Class Form2
                     .CurrentCell.Style.BackColor = Color.White
                     .CurrentCell.Style.SelectionBackColor = Color.White
                     For i As Integer = 0 To 9
-                        sValue = Ini.IniFileRead("Data0", CStr(ii) & "-" & CStr(i), "", FileName & strFileName & ".txt")
+                        sValue = Ini.IniFileRead("Data0", CStr(ii) & "-" & CStr(i), "", sDataPath & strFileName & ".txt")
                         If sValue <> "" Then
                             If IsNumeric(sValue) Then
                                 '型Ｓ，Ｆが設定されていればフォーマットする
@@ -253,7 +253,7 @@ Public Class Form2
 
                     '計算
                     For i As Integer = 0 To 9
-                        sValue = Ini.IniFileRead("Data0", CStr(ii) & "-" & CStr(i), "", FileName & strFileName & ".txt")
+                        sValue = Ini.IniFileRead("Data0", CStr(ii) & "-" & CStr(i), "", sDataPath & strFileName & ".txt")
                         If sValue <> "" Then
                             ' Column header tags drive the recalculation. The first character is
                             ' the column that seeds the value. Each following "*n" multiplies by
@@ -310,7 +310,7 @@ jmp1:
             If .Visible = True Then
                 .Rows.Clear()
                 For ii = 0 To 99
-                    sValue = Ini.IniFileRead("Data1", CStr(ii) & "-0", "", FileName & strFileName & ".txt")
+                    sValue = Ini.IniFileRead("Data1", CStr(ii) & "-0", "", sDataPath & strFileName & ".txt")
                     ' The second grid stops at the first empty row in the same way, but its values
                     ' are copied as stored, with no formatting and no recalculation.
                     If sValue = "" Then Exit For '←データがなければ以下は全てNO
@@ -318,7 +318,7 @@ jmp1:
                     .CurrentCell.Style.BackColor = Color.White
                     .CurrentCell.Style.SelectionBackColor = Color.White
                     For i As Integer = 0 To 9
-                        sValue = Ini.IniFileRead("Data1", CStr(ii) & "-" & CStr(i), "", FileName & strFileName & ".txt")
+                        sValue = Ini.IniFileRead("Data1", CStr(ii) & "-" & CStr(i), "", sDataPath & strFileName & ".txt")
                         If sValue <> "" Then
                             .Rows(ii).Cells(i).Value = sValue
                         End If
@@ -356,7 +356,6 @@ jmp1:
     ''' </summary>
     Private Sub ScreenReSize()
         Dim ii As Integer
-        Dim iInt As Integer
         Dim workingArea As Rectangle = Screen.PrimaryScreen.WorkingArea
 
         If iScreenHeight > workingArea.Height Then iScreenHeight = workingArea.Height
@@ -394,7 +393,6 @@ jmp1:
         Next
 
         For ii = 0 To _DataGridView2.Count - 1
-            iInt = _DataGridView2(ii).Height / (_DataGridView2(ii).RowCount + 1)
             _DataGridView2(ii).Top = _iDataGridView2(ii, 1) * iy
             _DataGridView2(ii).Left = _iDataGridView2(ii, 2) * ix
             _DataGridView2(ii).Height = _iDataGridView2(ii, 3) * iy
