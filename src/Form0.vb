@@ -46,15 +46,15 @@ Public Class Form0
         Next
         ' The strip is cleared so it holds only the Help menu built here.
         MenuStrip0.Items.Clear()
-        Dim menuStrip0a As New System.Windows.Forms.ToolStripMenuItem
-        With menuStrip0a
+        Dim tsmItem As New System.Windows.Forms.ToolStripMenuItem
+        With tsmItem
             .Text = "ヘルプ(&H)" '&Hはショートカットキー
             .DropDownItems.Add("あったらいいな機能(&W)", Nothing, AddressOf Want)
             .DropDownItems.Add("操作説明(&D)", Nothing, AddressOf Doc)
             .DropDownItems.Add("バージョン情報(&A)", Nothing, AddressOf About)
             .DropDownItems.Add("アンインストール(&U)", Nothing, AddressOf Uninst)
         End With
-        MenuStrip0.Items.Add(menuStrip0a)
+        MenuStrip0.Items.Add(tsmItem)
         ' This is set before DefaultScreen so the Move events it raises record the centred
         ' position. While iStart is 0, moves are ignored.
         iStart = 1

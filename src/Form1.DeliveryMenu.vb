@@ -34,15 +34,15 @@ Partial Public Class Form1
         ' Cleared first so repeated calls do not stack duplicate File menus.
         MenuStrip1.Items.Clear()
 
-        Dim m1 As New ToolStripMenuItem
-        m1.Text = "ファイル(&F)"
-        m1.DropDownItems.Add("納品一覧表(&F)", Nothing, AddressOf TextFound)
-        m1.DropDownItems.Add("印刷プレビュー(&P)", Nothing, AddressOf PrintView)
-        m1.DropDownItems.Add("入力クリア(&C)", Nothing, AddressOf TextClear)
-        m1.DropDownItems.Add("見積サンプル(&S)", Nothing, AddressOf Sample)
+        Dim objMenuFile As New ToolStripMenuItem
+        objMenuFile.Text = "ファイル(&F)"
+        objMenuFile.DropDownItems.Add("納品一覧表(&F)", Nothing, AddressOf TextFound)
+        objMenuFile.DropDownItems.Add("印刷プレビュー(&P)", Nothing, AddressOf PrintView)
+        objMenuFile.DropDownItems.Add("入力クリア(&C)", Nothing, AddressOf TextClear)
+        objMenuFile.DropDownItems.Add("見積サンプル(&S)", Nothing, AddressOf Sample)
         ' Close here closes this form itself.
-        m1.DropDownItems.Add("メニューに戻る(&M)", Nothing, AddressOf Close)
-        MenuStrip1.Items.Add(m1)
+        objMenuFile.DropDownItems.Add("メニューに戻る(&M)", Nothing, AddressOf Close)
+        MenuStrip1.Items.Add(objMenuFile)
     End Sub
 
 End Class
